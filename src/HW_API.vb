@@ -73,7 +73,7 @@ Module HW_API
     Public Declare Function textLinespace Lib "HW_API" (ByVal unit As Integer) As Integer
     Public Declare Function textBold Lib "HW_API" (ByVal bold As Integer) As Integer
     Public Declare Function feedUnit Lib "HW_API" (ByVal unit As Integer) As Integer
-    Public Declare Function textFont Lib "HW_API" (ByVal sytle As Integer) As Integer
+    Public Declare Function textFont Lib "HW_API" (ByVal style As Integer) As Integer
     Public Declare Function inter_font Lib "HW_API" (ByVal region As Integer) As Integer
     Public Declare Function textAlign Lib "HW_API" (ByVal align As Integer) As Integer
     Public Declare Function codePage Lib "HW_API" (ByVal code As Integer) As Integer
