@@ -74,7 +74,7 @@ Public Class HW_APITests
         Assert.Equal({"setPagemode", "setPagemodeDirection 3", "setPagemodePosition 0 0 512 400",
                       "setTicketposition 40 120", "printPagemode", "setLinemode"},
                      Print(Function() setPagemode(), Function() setPagemodeDirection(PAGEDIRECTION_R_90),
-                           Function() setPagemodePosition(0, 0, 512, 400), Function() setTicketposition(CStr(40), CStr(120)),
+                           Function() setPagemodePosition(0, 0, 512, 400), Function() setTicketposition("40", "120"),
                            Function() printPagemode(), Function() setLinemode()))
     End Sub
 
